@@ -1,0 +1,161 @@
+Namespace 金馆长熊猫表情生成器
+Public Class 详细信息
+    Private Sub 详细信息_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim a As String
+        a = sqloperation("select * from " & biaoming() & " where 名称='" & Replace(分享.ming, "'", "''") & "'")
+        If a = "error" Then
+            Me.Close()
+        Else
+            Label9.Text = 1
+            Dim tmp() As String = Split(a)
+            Dim b As String
+            Dim str As String
+            Dim i As Integer
+            Dim num As Integer
+            Label4.Text = "用户:" & tmp(1)
+            Label1.Text = "作者:" & tmp(2)
+            Label2.Text = "名称:" & tmp(3)
+            Label3.Text = "时间:" & tmp(4)
+            Label5.Text = "下载次数:" & tmp(7)
+            b = "简介:" & tmp(5)
+            str = ""
+            num = 0
+            For i = 1 To b.Length
+                num = num + 1
+                If num = 26 Then
+                    str = str & vbCrLf
+                    num = 0
+                End If
+                str = str & Mid(b, i, 1)
+            Next
+            Label6.Text = str
+            Dim avg As String
+            avg = sqloperation("select avg(评分) as avgvalue from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "'")
+            Label12.Text = "平均评分:" & avg
+            PictureBox1.Image = webimage("http://panda.example/jgz/" & tmp(8))
+            Call zongshu()
+            Call pinglun(Label9.Text)
+        End If
+
+    End Sub
+    Sub pinglun(ByVal ye As Integer)
+        GroupBox1.Visible = False
+        GroupBox2.Visible = False
+        Dim a, b As Integer
+        Dim c As String
+        Dim tmp(), str, info As String
+        Dim count, asd, i, vp As Integer
+        Dim los() As GroupBox
+        Dim losa() As Label
+        count = sqloperation("select count(*) as totalcount from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "'")
+        asd = 0
+        a = count
+        If ye * 2 > a Then
+            asd = a - (ye - 1) * 2
+        Else
+            asd = ye * 2 - (ye - 1) * 2
+        End If
+        c = sqloperation("select top " & asd & " * from (select top " & ye * 2 & " * from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "' order by id asc)  order by id desc")
+        If c = "error" Then
+            Label7.Text = "评论:暂无评论"
+        Else
+            Label7.Text = "评论:"
+            los = {GroupBox1, GroupBox2}
+            losa = {Label10, Label11}
+            tmp = Split(c, Chr(13))
+            For i = 0 To tmp.Length - 2
+                Dim str1() As String
+                str1 = Split(tmp(i))
+                los(i).Text = "用户:" & str1(1) & "    评分:" & str1(5)
+                vp = 0
+                str = ""
+                info = "评论信息:" & str1(4)
+                For b = 1 To info.Length
+                    vp = vp + 1
+                    If vp = 45 Then
+                        str = str & vbCrLf
+                        vp = 0
+                    End If
+                    str = str & Mid(info, b, 1)
+                Next
+                losa(i).Text = str
+                los(i).Visible = True
+            Next
+        End If
+    End Sub
+    Sub zongshu()
+        Dim b As String
+        Dim c As Integer
+        b = sqloperation("select count(*) as totalcount from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "'")
+        If b = "error" Then
+
+        Else
+            c = 分享.qvzheng(Int(b) / 2)
+            Label8.Text = "共" & c & "页"
+            NumericUpDown1.Maximum = c
+        End If
+    End Sub
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        评论.ShowDialog()
+    End Sub
+
+    Private Sub LinkLabel4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
+        Label9.Text -= 1
+        If Label9.Text < NumericUpDown1.Minimum Then
+            Label9.Text = NumericUpDown1.Minimum
+        End If
+        Call zongshu()
+        Call pinglun(Label9.Text)
+    End Sub
+
+    Private Sub LinkLabel5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel5.LinkClicked
+        Label9.Text += 1
+        If Label9.Text > NumericUpDown1.Maximum Then
+            Label9.Text = NumericUpDown1.Maximum
+        End If
+        Call zongshu()
+        Call pinglun(Label9.Text)
+    End Sub
+
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        发留言.ShowDialog()
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim xz As String = sqloperation("select 下载地址,下载次数 from " & biaoming() & " where 名称='" & Replace(分享.ming, "'", "''") & "'")
+        If xz = "error" Then
+            MsgBox("出现错误，请联系开发者", MsgBoxStyle.Exclamation)
+        Else
+            Dim tmp() As String = Split(xz)
+            Dim xz1 As String
+            xz1 = sqloperation("update " & biaoming() & " set 下载次数=" & tmp(1) + 1 & " where 名称='" & Replace(分享.ming, "'", "''") & "'")
+            If xz1 = "true" Then
+            Else
+                MsgBox("出现错误，请联系开发者", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
+            Try
+                If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+                    My.Computer.Network.DownloadFile("ftp://203.0.113.10/Data/jgz/" & tmp(0), SaveFileDialog1.FileName, "pandauser", "PASSWORD_PLACEHOLDER")
+                End If
+            Catch ex As Exception
+                MsgBox("出现错误，请联系开发者", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End Try
+
+            MsgBox("下载成功！", MsgBoxStyle.Information)
+        End If
+    End Sub
+
+
+    Private Function biaoming() As String
+        Return "[" & Replace(分享.lei, "]", "]]") & "]"
+    End Function
+
+    Private Sub LinkLabel6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel6.LinkClicked
+        Label9.Text = NumericUpDown1.Value
+        Call zongshu()
+        Call pinglun(Label9.Text)
+    End Sub
+End Class
+End Namespace
