@@ -136,7 +136,7 @@ Public Class 详细信息
             End If
             Try
                 If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    My.Computer.Network.DownloadFile("ftp://203.0.113.10/Data/jgz/" & tmp(0), SaveFileDialog1.FileName, "pandauser", "PASSWORD_PLACEHOLDER")
+                    My.Computer.Network.DownloadFile(My.Settings.ftpdizhi & tmp(0), SaveFileDialog1.FileName, "pandauser", "PASSWORD_PLACEHOLDER")
                 End If
             Catch ex As Exception
                 MsgBox("出现错误，请联系开发者", MsgBoxStyle.Exclamation)

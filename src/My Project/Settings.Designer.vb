@@ -25,6 +25,15 @@ Namespace My
                 Me("beijing") = value
             End Set
         End Property
+
+        '详细信息 从这个 FTP 文件夹下载分享的文件。
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://127.0.0.1:2121/Data/jgz/")> _
+        Public ReadOnly Property ftpdizhi() As String
+            Get
+                Return CType(Me("ftpdizhi"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
