@@ -6,7 +6,7 @@ Imports System.Net
 Imports System.Text
 Imports Mono.Data.Sqlite
 
-Public Module Server
+Module Server
     ' The key that access.sqloperation sends, and the text that the host adds to each page (My.Resources.zjw).
     Const Key As String = "YOUR_SERVICE_KEY"
     Const Banner As String = "<!--zjw-->"
@@ -14,12 +14,6 @@ Public Module Server
     Private db As SqliteConnection
 
     Sub Main()
-        Start()
-        Console.WriteLine("web stand-in on http://*:8080/")
-        Threading.Thread.Sleep(Threading.Timeout.Infinite)
-    End Sub
-
-    Public Sub Start()
         Dim folder = AppDomain.CurrentDomain.BaseDirectory
         db = New SqliteConnection("Data Source=:memory:")
         db.Open()
@@ -29,20 +23,16 @@ Public Module Server
         Dim listener As New HttpListener()
         listener.Prefixes.Add("http://*:8080/")
         listener.Start()
-        Dim t As New Threading.Thread(
-            Sub()
-                Do
-                    Dim ctx = listener.GetContext()
-                    Try
-                        Answer(ctx, folder)
-                    Catch ex As Exception
-                        ctx.Response.StatusCode = 500
-                    End Try
-                    ctx.Response.Close()
-                Loop
-            End Sub)
-        t.IsBackground = True
-        t.Start()
+        Console.WriteLine("web stand-in on http://*:8080/")
+        Do
+            Dim ctx = listener.GetContext()
+            Try
+                Answer(ctx, folder)
+            Catch ex As Exception
+                ctx.Response.StatusCode = 500
+            End Try
+            ctx.Response.Close()
+        Loop
     End Sub
 
     Private Sub Answer(ByVal ctx As HttpListenerContext, ByVal folder As String)
