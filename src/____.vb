@@ -47,7 +47,7 @@ Public Class 详细信息
         Dim count, asd, i, vp As Integer
         Dim los() As GroupBox
         Dim losa() As Label
-        count = sqloperation("select count(*) as totalcount from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "'")
+        count = Val(sqloperation("select count(*) as totalcount from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "'"))
         asd = 0
         a = count
         If ye * 2 > a Then
@@ -127,6 +127,7 @@ Public Class 详细信息
             MsgBox("出现错误，请联系开发者", MsgBoxStyle.Exclamation)
         Else
             Dim tmp() As String = Split(xz)
+            If SaveFileDialog1.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
             Dim xz1 As String
             xz1 = sqloperation("update " & biaoming() & " set 下载次数=" & tmp(1) + 1 & " where 名称='" & Replace(分享.ming, "'", "''") & "'")
             If xz1 = "true" Then
@@ -135,9 +136,7 @@ Public Class 详细信息
                 Exit Sub
             End If
             Try
-                If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    My.Computer.Network.DownloadFile(My.Settings.ftpdizhi & tmp(0), SaveFileDialog1.FileName, "pandauser", "PASSWORD_PLACEHOLDER")
-                End If
+                My.Computer.Network.DownloadFile(My.Settings.ftpdizhi & tmp(0), SaveFileDialog1.FileName, "pandauser", "PASSWORD_PLACEHOLDER")
             Catch ex As Exception
                 MsgBox("出现错误，请联系开发者", MsgBoxStyle.Exclamation)
                 Exit Sub

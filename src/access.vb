@@ -9,6 +9,8 @@ Public Class access
             sql = Replace(sql, "/", "~")
             sql = Replace(sql, " ", "/")
             sql = Replace(sql, "+", "\")
+            sql = Replace(sql, "%", "%25")
+            sql = Replace(sql, "&", "%26")
             Dim WebClientObject As WebClient = New WebClient()
             WebClientObject.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
             Dim bytesToSend As Byte() = System.Text.Encoding.UTF8.GetBytes("key=YOUR_SERVICE_KEY&sql=" & sql)
@@ -52,14 +54,16 @@ Public Class access
         Dim bytes As Byte() = WebClientObject.DownloadData(url)
         Dim streamObject As MemoryStream = New MemoryStream
         streamObject.Write(bytes, 0, bytes.Length)
+        streamObject.Position = 0
+        ' The image reads from the stream for as long as it lives, so the stream stays open.
         Dim returnImage As Image = Image.FromStream(streamObject)
-        streamObject.Close()
         GC.Collect()
         Return returnImage
     End Function
 
     Public Shared Function shijian()
         Dim temp As String = weburl("http://emoji-host.example/jgz/time.asp", "get")
+        If temp = "error" Then Return temp
         Dim timeitem() As String = Split(temp, " ")
         Return timeitem(0) + "年" + timeitem(1) + "月" + timeitem(2) + "日"
     End Function

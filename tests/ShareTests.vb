@@ -45,18 +45,23 @@ Public Class ShareTests
 
     <Fact>
     Sub 详细信息显示作品评分图片和分页评论()
-        Dim page1 As String() = Nothing, page2 As String() = Nothing
+        Dim page1 As String() = Nothing, page2 As String() = Nothing, offline As String = Nothing
         Details("表情", "微笑熊猫", Sub(f)
                                     Dim d = CType(f, 详细信息)
                                     page1 = {d.Label4.Text, d.Label1.Text, d.Label3.Text, d.Label5.Text, d.Label6.Text, d.Label12.Text, d.Label8.Text,
                                              d.PictureBox1.Image.Width, d.GroupBox1.Text, d.Label10.Text, d.GroupBox2.Text, d.Label11.Text}
                                     Ui.Click(d.LinkLabel5)
                                     page2 = {d.Label9.Text, d.GroupBox1.Text, d.Label10.Text, d.GroupBox2.Visible}
+                                    Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
+                                    Ui.Click(d.LinkLabel4)
+                                    offline = d.Label7.Text
                                     f.Close()
                                 End Sub)
         Assert.Equal({"用户:熊猫", "作者:金馆长", "时间:2012年5月1日", "下载次数:3", "简介:金馆长的微笑，配上熊猫头。", "平均评分:4" & vbCr, "共2页",
                       "20", "用户:路人    评分:4", "评论信息:收藏了", "用户:熊猫    评分:5", "评论信息:太好笑了"}, page1)
         Assert.Equal({"2", "用户:熊猫    评分:3", "评论信息:第三条评论", "False"}, page2)
+        ' With the host out of reach, a page has no comments to show.
+        Assert.Equal("评论:暂无评论", offline)
     End Sub
 
     <Fact>
@@ -136,7 +141,7 @@ Public Class ShareTests
     End Sub
 
     ' access: SQL travels intact through the program's encoding, the host's added text is stripped,
-    ' the host's date comes as 年月日, and a failed web call says so and answers "error".
+    ' the host's date comes as 年月日, and a failed web call says so and answers "error", also for the date.
     <Fact>
     Sub 网络调用()
         Assert.Equal("1/2+3'4" & vbCr, access.sqloperation("select '1/2+3''4'"))
@@ -145,5 +150,8 @@ Public Class ShareTests
         Ui.Modal(Sub() answered = access.weburl("http://emoji-host.example/jgz/none.asp", "get"), AddressOf Answer)
         Assert.Equal("error", answered)
         Assert.StartsWith("出现错误,此功能需要网络", said.Single())
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:1")
+        Ui.Modal(Sub() answered = access.shijian(), AddressOf Answer)
+        Assert.Equal("error", answered)
     End Sub
 End Class

@@ -289,7 +289,11 @@ namespace 金馆长熊猫表情生成器
             {
                 if (!string.IsNullOrEmpty(My.MySettingsProperty.Settings.beijing))
                 {
-                    BackgroundImage = Image.FromFile(My.MySettingsProperty.Settings.beijing);
+                    // A copy, so that the file is not held open.
+                    using (Image file = Image.FromFile(My.MySettingsProperty.Settings.beijing))
+                    {
+                        BackgroundImage = new Bitmap(file);
+                    }
                 }
             }
             catch (Exception)
@@ -299,6 +303,7 @@ namespace 金馆长熊猫表情生成器
             Graphics g = Graphics.FromImage(imag);
             g.Clear(Color.White);
             g.DrawImage(My.MyProject.Forms.Form1.PictureBox1.Image, 0, 0, 212, 229);
+            g.Dispose();
             PictureBox1.Image = imag;
         }
 
@@ -348,12 +353,15 @@ namespace 金馆长熊猫表情生成器
                 g.DrawLine(pen, x, y, e.X, e.Y);
                 x = e.X;
                 y = e.Y;
+                PictureBox1.Invalidate();
             }
             else if (liang == 3)
             {
                 x1.Add(e.X);
                 y1.Add(e.Y);
             }
+            g.Dispose();
+            pen.Dispose();
         }
 
         private void PictureBox1_MouseUp(object sender, MouseEventArgs e)
@@ -399,6 +407,8 @@ namespace 金馆长熊猫表情生成器
                     g.FillRectangle(pen.Brush, rect);
                 }
             }
+            g.Dispose();
+            pen.Dispose();
             PictureBox1.Image = imag;
             liang = 0;
         }
