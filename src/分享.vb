@@ -11,10 +11,10 @@ Public Class 分享
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         ListBox1.Items.Clear()
-        Dim a As String = sqloperation("select 名称 from [" & ComboBox1.Text & "]")
-        If a <> "error" Then
+        Dim rows As String = sqloperation("select 名称 from [" & ComboBox1.Text & "]")
+        If rows <> "error" Then
             ' Each answer row ends with Chr(13).
-            Dim tmp() As String = Split(a, Chr(13))
+            Dim tmp() As String = Split(rows, Chr(13))
             For i As Integer = 0 To tmp.Length - 2
                 ListBox1.Items.Add(tmp(i))
             Next

@@ -1,14 +1,14 @@
 Namespace 金馆长熊猫表情生成器
 Public Class 详细信息
     Private Sub 详细信息_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim a As String
-        a = sqloperation("select * from " & biaoming() & " where 名称='" & Replace(分享.ming, "'", "''") & "'")
-        If a = "error" Then
+        Dim item As String
+        item = sqloperation("select * from " & biaoming() & " where 名称='" & Replace(分享.ming, "'", "''") & "'")
+        If item = "error" Then
             Me.Close()
         Else
             Label9.Text = 1
-            Dim tmp() As String = Split(a)
-            Dim b As String
+            Dim tmp() As String = Split(item)
+            Dim intro As String
             Dim str As String
             Dim i As Integer
             Dim num As Integer
@@ -17,16 +17,16 @@ Public Class 详细信息
             Label2.Text = "名称:" & tmp(3)
             Label3.Text = "时间:" & tmp(4)
             Label5.Text = "下载次数:" & tmp(7)
-            b = "简介:" & tmp(5)
+            intro = "简介:" & tmp(5)
             str = ""
             num = 0
-            For i = 1 To b.Length
+            For i = 1 To intro.Length
                 num = num + 1
                 If num = 26 Then
                     str = str & vbCrLf
                     num = 0
                 End If
-                str = str & Mid(b, i, 1)
+                str = str & Mid(intro, i, 1)
             Next
             Label6.Text = str
             Dim avg As String
@@ -41,58 +41,57 @@ Public Class 详细信息
     Sub pinglun(ByVal ye As Integer)
         GroupBox1.Visible = False
         GroupBox2.Visible = False
-        Dim a, b As Integer
-        Dim c As String
+        Dim b As Integer
+        Dim rows As String
         Dim tmp(), str, info As String
-        Dim count, asd, i, vp As Integer
-        Dim los() As GroupBox
-        Dim losa() As Label
+        Dim count, pagerows, i, num As Integer
+        Dim boxes() As GroupBox
+        Dim labels() As Label
         count = Val(sqloperation("select count(*) as totalcount from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "'"))
-        asd = 0
-        a = count
-        If ye * 2 > a Then
-            asd = a - (ye - 1) * 2
+        pagerows = 0
+        If ye * 2 > count Then
+            pagerows = count - (ye - 1) * 2
         Else
-            asd = ye * 2 - (ye - 1) * 2
+            pagerows = ye * 2 - (ye - 1) * 2
         End If
-        c = sqloperation("select top " & asd & " * from (select top " & ye * 2 & " * from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "' order by id asc)  order by id desc")
-        If c = "error" Then
+        rows = sqloperation("select top " & pagerows & " * from (select top " & ye * 2 & " * from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "' order by id asc)  order by id desc")
+        If rows = "error" Then
             Label7.Text = "评论:暂无评论"
         Else
             Label7.Text = "评论:"
-            los = {GroupBox1, GroupBox2}
-            losa = {Label10, Label11}
-            tmp = Split(c, Chr(13))
+            boxes = {GroupBox1, GroupBox2}
+            labels = {Label10, Label11}
+            tmp = Split(rows, Chr(13))
             For i = 0 To tmp.Length - 2
                 Dim str1() As String
                 str1 = Split(tmp(i))
-                los(i).Text = "用户:" & str1(1) & "    评分:" & str1(5)
-                vp = 0
+                boxes(i).Text = "用户:" & str1(1) & "    评分:" & str1(5)
+                num = 0
                 str = ""
                 info = "评论信息:" & str1(4)
                 For b = 1 To info.Length
-                    vp = vp + 1
-                    If vp = 45 Then
+                    num = num + 1
+                    If num = 45 Then
                         str = str & vbCrLf
-                        vp = 0
+                        num = 0
                     End If
                     str = str & Mid(info, b, 1)
                 Next
-                losa(i).Text = str
-                los(i).Visible = True
+                labels(i).Text = str
+                boxes(i).Visible = True
             Next
         End If
     End Sub
     Sub zongshu()
-        Dim b As String
-        Dim c As Integer
-        b = sqloperation("select count(*) as totalcount from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "'")
-        If b = "error" Then
+        Dim total As String
+        Dim pages As Integer
+        total = sqloperation("select count(*) as totalcount from 评论 where 名称='" & Replace(分享.ming, "'", "''") & "' and 类型='" & Replace(分享.lei, "'", "''") & "'")
+        If total = "error" Then
 
         Else
-            c = 分享.qvzheng(Int(b) / 2)
-            Label8.Text = "共" & c & "页"
-            NumericUpDown1.Maximum = c
+            pages = 分享.qvzheng(Int(total) / 2)
+            Label8.Text = "共" & pages & "页"
+            NumericUpDown1.Maximum = pages
         End If
     End Sub
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
