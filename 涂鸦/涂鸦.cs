@@ -30,7 +30,7 @@ namespace 金馆长熊猫表情生成器
         #endregion
 
         #region 绘图状态字段
-        private byte liang;//当前绘图模式：1画笔 2直线 3圆形 4矩形
+        private byte mode;//当前绘图模式：1画笔 2直线 3圆形 4矩形
         private float x;
         private float y;
         private List<float> x1 = new List<float>();
@@ -319,25 +319,25 @@ namespace 金馆长熊猫表情生成器
         {
             if (RadioButton1.Checked)
             {
-                liang = 1;
+                mode = 1;
                 x = e.X;
                 y = e.Y;
             }
             else if (RadioButton2.Checked)
             {
-                liang = 2;
+                mode = 2;
                 x = e.X;
                 y = e.Y;
             }
             else if (RadioButton3.Checked)
             {
-                liang = 3;
+                mode = 3;
                 x1.Clear();
                 y1.Clear();
             }
             else if (RadioButton4.Checked)
             {
-                liang = 4;
+                mode = 4;
                 x = e.X;
                 y = e.Y;
             }
@@ -348,14 +348,14 @@ namespace 金馆长熊猫表情生成器
             imag = (Bitmap)PictureBox1.Image;
             Graphics g = Graphics.FromImage(imag);
             Pen pen = new Pen(Label3.BackColor, Convert.ToSingle(NumericUpDown1.Value));
-            if (liang == 1)
+            if (mode == 1)
             {
                 g.DrawLine(pen, x, y, e.X, e.Y);
                 x = e.X;
                 y = e.Y;
                 PictureBox1.Invalidate();
             }
-            else if (liang == 3)
+            else if (mode == 3)
             {
                 x1.Add(e.X);
                 y1.Add(e.Y);
@@ -370,11 +370,11 @@ namespace 金馆长熊猫表情生成器
             Graphics g = Graphics.FromImage(imag);
             Pen pen = new Pen(Label3.BackColor, Convert.ToSingle(NumericUpDown1.Value));
             Rectangle ellipseRect = default(Rectangle), rect = default(Rectangle);
-            if (liang == 2)
+            if (mode == 2)
             {
                 g.DrawLine(pen, x, y, e.X, e.Y);
             }
-            else if (liang == 3)
+            else if (mode == 3)
             {
                 if (x1.Count > 0)
                 {
@@ -392,7 +392,7 @@ namespace 金馆长熊猫表情生成器
                     }
                 }
             }
-            else if (liang == 4)
+            else if (mode == 4)
             {
                 rect.X = (int)Math.Round(Math.Min(x, e.X));
                 rect.Y = (int)Math.Round(Math.Min(y, e.Y));
@@ -410,7 +410,7 @@ namespace 金馆长熊猫表情生成器
             g.Dispose();
             pen.Dispose();
             PictureBox1.Image = imag;
-            liang = 0;
+            mode = 0;
         }
 
         private void Button2_Click(object sender, EventArgs e)
