@@ -13,8 +13,8 @@ Public Class 分享
         ListBox1.Items.Clear()
         Dim rows As String = sqloperation("select 名称 from [" & ComboBox1.Text & "]")
         If rows <> "error" Then
-            ' Each answer row ends with Chr(13).
-            Dim tmp() As String = Split(rows, Chr(13))
+            ' Each answer row ends with vbCr.
+            Dim tmp() As String = Split(rows, vbCr)
             For i As Integer = 0 To tmp.Length - 2
                 ListBox1.Items.Add(tmp(i))
             Next

@@ -61,7 +61,7 @@ Public Class 详细信息
             Label7.Text = "评论:"
             boxes = {GroupBox1, GroupBox2}
             labels = {Label10, Label11}
-            tmp = Split(rows, Chr(13))
+            tmp = Split(rows, vbCr)
             For i = 0 To tmp.Length - 2
                 Dim str1() As String
                 str1 = Split(tmp(i))

@@ -55,7 +55,7 @@ Module Server
     End Sub
 
     ' Runs one statement as the host does: a select answers its rows, fields joined by a space and
-    ' each row followed by Chr(13), or "error" when it has none; any other statement answers "true".
+    ' each row followed by vbCr, or "error" when it has none; any other statement answers "true".
     Private Function Sql(ByVal text As String) As String
         ' Undoes the program's encoding, which turned "/" into "~", then " " into "/", then "+" into "\".
         text = Limit(text.Replace("\", "+").Replace("/", " ").Replace("~", "/"))
@@ -71,7 +71,7 @@ Module Server
                         For i = 0 To r.FieldCount - 1
                             rows.Append(If(i = 0, "", " ")).Append(r.GetValue(i))
                         Next
-                        rows.Append(Chr(13))
+                        rows.Append(vbCr)
                     End While
                 End Using
                 Return If(rows.Length = 0, "error", rows.ToString())
